@@ -190,16 +190,14 @@ Public Class Form1
         ButtonAnnuler.Enabled = False
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, Supprimer.Click
         If Index <> -1 Then
             ' Index is 1-based here too, hence Index - 1 on the lists.
             ListeValeursReelles.RemoveAt(Index - 1)
             ListeValeursArrondies.RemoveAt(Index - 1)
 
             Dim i As Integer
-            For i = 0 To ListeValeursReelles.Count - 1
-                ListViewValeurs.Columns.RemoveAt(1)
-            Next
+            ListViewValeurs.Clear()
             ComboBox1.Items.Clear()
 
             ListViewValeurs.Columns.Add("Valeur " & 0, 0, HorizontalAlignment.Center)
@@ -216,6 +214,7 @@ Public Class Form1
                     ListViewValeurs.Width = ListViewValeurs.Width + 100
                     ComboBox1.Items.Add((i + 1).ToString)
                 Next
+                TextBox1.Text = ListViewValeurs.Columns.Count
 
                 'appel procédure affichage dessin
                 AfficheDessin()
@@ -246,7 +245,7 @@ Public Class Form1
         Effacement()
     End Sub
 
-    Private Sub Supprimer_Click(sender As Object, e As EventArgs) Handles Supprimer.Click
+    Private Sub Supprimer_Click(sender As Object, e As EventArgs)
         If Index <> -1 Then
             ListeValeursReelles.RemoveAt(Index)
             ListeValeursArrondies.RemoveAt(Index)
