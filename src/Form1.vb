@@ -165,8 +165,14 @@ Public Class Form1
     Private Sub ButtonConfirmer_Click(sender As Object, e As EventArgs) Handles ButtonConfirmer.Click
         ' With no span chosen, Confirmer does nothing and the form stays in edit mode.
         If Index <> -1 Then
-            ListeValeursReelles(Index - 1) = Convert.ToSingle(LongueurModifier.Text)
-            ListeValeursArrondies(Index - 1) = Math.Round(Math.Round(Convert.ToDouble(LongueurModifier.Text)))
+            Try
+                ListeValeursReelles(Index - 1) = Convert.ToSingle(LongueurModifier.Text)
+                ListeValeursArrondies(Index - 1) = Math.Round(Math.Round(Convert.ToDouble(LongueurModifier.Text)))
+            Catch
+                ' Text that does not parse changes nothing, and the form stays in edit mode.
+                MessageBox.Show("La valeur entrée n'est pas numérique")
+                Exit Sub
+            End Try
             ListViewValeurs.Items(0).SubItems(Index).Text = LongueurModifier.Text
 
             'appel procédure affichage dessin

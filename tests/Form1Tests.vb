@@ -23,6 +23,18 @@ Public Class Form1Tests
         Return f.ComboBox1.Items.Cast(Of String)().ToArray()
     End Function
 
+    ' Closes the message box that the next click opens, as a user would.
+    Private Sub FermerLeMessage(f As WindowsApplication1.Form1)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot f).ToArray()
+                                   t.Stop()
+                                   m.Close()
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
     ' The form as Effacement leaves it: no span in the table, the combo or the diagram.
     Private Sub EstVide(f As WindowsApplication1.Form1)
         Assert.Empty(Colonnes(f))
@@ -55,6 +67,12 @@ Public Class Form1Tests
         Using f = Ouvrir("3.5", "4")
             f.ComboBox1.SelectedIndex = 0
             f.ButtonModifier.PerformClick()
+            f.LongueurModifier.Text = "x"
+            FermerLeMessage(f)
+            f.ButtonConfirmer.PerformClick()
+            Assert.True(f.ButtonConfirmer.Enabled)
+            Assert.Equal({"3,5", "4,0"}, Valeurs(f))
+
             f.LongueurModifier.Text = "6"
             f.ButtonConfirmer.PerformClick()
             Assert.Equal({"6", "4,0"}, Valeurs(f))
