@@ -253,22 +253,26 @@ Public Class Form1
 
     Private Sub Supprimer_Click(sender As Object, e As EventArgs)
         If Index <> -1 Then
-            ListeValeursReelles.RemoveAt(Index)
-            ListeValeursArrondies.RemoveAt(Index)
+            ListeValeursReelles.RemoveAt(Index - 1)
+            ListeValeursArrondies.RemoveAt(Index - 1)
 
-            ListViewValeurs.Items.Clear()
+            ListViewValeurs.Clear()
+            ComboBox1.Items.Clear()
+            ListViewValeurs.Columns.Add("Valeur " & 0, 0, HorizontalAlignment.Center)
+            ListViewValeurs.Items.Add("")
+            ListViewValeurs.Width = 0
 
             If ListeValeursArrondies.Count = 0 Then
                 Effacement()
             Else
                 Dim i As Integer
                 For i = 0 To ListeValeursReelles.Count - 1
-                    Dim LIstitem As New ListViewItem
-                    LIstitem.Text = "Travée " & (i + 1).ToString
-                    LIstitem.SubItems.Add(ListeValeursReelles(i).ToString)
-                    LIstitem.SubItems.Add(ListeValeursArrondies(i).ToString)
-                    ListViewValeurs.Items.Add(LIstitem)
+                    ListViewValeurs.Columns.Add("Valeur " & (i + 1).ToString, 100, HorizontalAlignment.Center)
+                    ListViewValeurs.Items(0).SubItems.Add(ListeValeursReelles(i).ToString)
+                    ListViewValeurs.Width = ListViewValeurs.Width + 100
+                    ComboBox1.Items.Add((i + 1).ToString)
                 Next
+                TextBox1.Text = ListViewValeurs.Columns.Count
 
                 'appel procédure affichage dessin
                 AfficheDessin()
@@ -276,6 +280,7 @@ Public Class Form1
 
             ZoneSaisie.Text = String.Empty
         End If
+        Index = -1
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
