@@ -293,6 +293,8 @@ Public Class Form1
             Supprimer.Enabled = False
             LongueurModifier.Enabled = False
             Button1.Enabled = False
+            Index = -1
+            Exit Sub
         End If
         ' Index is the 1-based span number picked in the combo, not a list position. It reads
         ' SubItems(Index) directly because subitem 0 belongs to the hidden zero-width column,
