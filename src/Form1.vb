@@ -98,9 +98,9 @@ Public Class Form1
             Next
 
             'on efface la dernière frèche
-            Dim pencache As New Pen(Panel1.BackColor, 2)
+            Dim pencache As New Pen(Dessin.BackColor, 2)
             ' After the loop PosX is the last support, where no span follows, so its opening head
-            ' is overdrawn in Panel1's background colour.
+            ' is overdrawn in Dessin's background colour.
             .DrawLine(pencache, PosX, posMilieu + 40, PosX + 5, posMilieu + 35)
             .DrawLine(pencache, PosX, posMilieu + 40, PosX + 5, posMilieu + 45)
         End With
