@@ -196,7 +196,7 @@ Public Class Form1
         ButtonAnnuler.Enabled = False
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, Supprimer.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Index <> -1 Then
             ' Index is 1-based here too, hence Index - 1 on the lists.
             ListeValeursReelles.RemoveAt(Index - 1)
@@ -251,7 +251,7 @@ Public Class Form1
         Effacement()
     End Sub
 
-    Private Sub Supprimer_Click(sender As Object, e As EventArgs)
+    Private Sub Supprimer_Click(sender As Object, e As EventArgs) Handles Supprimer.Click
         If Index <> -1 Then
             ListeValeursReelles.RemoveAt(Index - 1)
             ListeValeursArrondies.RemoveAt(Index - 1)

@@ -106,6 +106,12 @@ Public Class Form1Tests
             Assert.Equal({"1", "2"}, Travees(f))
             Assert.Equal("3", f.TextBox1.Text)
             Assert.Equal((3 + 5 + 2) * 22 + 30, f.Dessin.Image.Width)
+
+            f.ComboBox1.SelectedIndex = 0
+            f.Button1.PerformClick()
+            Assert.Equal({"Valeur 1"}, Colonnes(f))
+            Assert.Equal({"5"}, Valeurs(f))
+            Assert.Equal({"1"}, Travees(f))
         End Using
     End Sub
 
