@@ -127,7 +127,7 @@ Public Class Form1
                     ' Math.Round on a Double rounds halves to even, so 2.5 gives 2 and 3.5 gives
                     ' 4. This whole-metre value is what the diagram draws at Ecart pixels per
                     ' metre.
-                    ListeValeursArrondies.Add(Math.Round(Math.Round(Convert.ToDouble(ZoneSaisie.Text))))
+                    ListeValeursArrondies.Add(Math.Round(Convert.ToDouble(ZoneSaisie.Text)))
                     ListViewValeurs.Columns.Add("Valeur " & ListeValeursReelles.Count.ToString, 100, HorizontalAlignment.Center)
                     ListViewValeurs.Items(0).SubItems.Add(ZoneSaisie.Text)
                     ListViewValeurs.Width = ListViewValeurs.Width + 100
@@ -167,7 +167,7 @@ Public Class Form1
         If Index <> -1 Then
             Try
                 ListeValeursReelles(Index - 1) = Convert.ToSingle(LongueurModifier.Text)
-                ListeValeursArrondies(Index - 1) = Math.Round(Math.Round(Convert.ToDouble(LongueurModifier.Text)))
+                ListeValeursArrondies(Index - 1) = Math.Round(Convert.ToDouble(LongueurModifier.Text))
             Catch
                 ' Text that does not parse changes nothing, and the form stays in edit mode.
                 MessageBox.Show("La valeur entrée n'est pas numérique")
@@ -299,7 +299,7 @@ Public Class Form1
         ' Index is the 1-based span number picked in the combo, not a list position. It reads
         ' SubItems(Index) directly because subitem 0 belongs to the hidden zero-width column,
         ' while the span lists are read at Index - 1.
-        Index = Math.Round(Math.Round(Convert.ToDouble(ComboBox1.Text)))
+        Index = Math.Round(Convert.ToDouble(ComboBox1.Text))
         LongueurModifier.Text = ListViewValeurs.Items(0).SubItems(Index).Text
     End Sub
 
