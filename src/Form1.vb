@@ -216,7 +216,7 @@ Public Class Form1
 
                 For i = 0 To ListeValeursReelles.Count - 1
                     ListViewValeurs.Columns.Add("Valeur " & (i + 1).ToString, 100, HorizontalAlignment.Center)
-                    ListViewValeurs.Items(0).SubItems.Add(Convert.ToDouble(ListeValeursReelles(i).ToString))
+                    ListViewValeurs.Items(0).SubItems.Add(ListeValeursReelles(i).ToString)
                     ListViewValeurs.Width = ListViewValeurs.Width + 100
                     ComboBox1.Items.Add((i + 1).ToString)
                 Next
