@@ -93,8 +93,8 @@ Public Class Form1
                 ' The multiplication and integer division happen before the additions, so the
                 ' label is centred on its span. A 4 m span starting at x=20 puts "L" at 20 + 88\2
                 ' - 10 = 54.
-                .DrawString("L" & (i + 1).ToString, New Font("Microsoft Serif", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Point(j + ListeValeursArrondies(i) * Ecart \ 2 - 10, posMilieu + 20))
-                .DrawString(ListeValeursArrondies(i), New Font("Microsoft Serif", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Point(j + ListeValeursArrondies(i) * Ecart \ 2 - 12, posMilieu + 45))
+                .DrawString("L" & (i + 1).ToString, New Font("Microsoft Sans Serif", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Point(j + ListeValeursArrondies(i) * Ecart \ 2 - 10, posMilieu + 20))
+                .DrawString(ListeValeursArrondies(i), New Font("Microsoft Sans Serif", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Point(j + ListeValeursArrondies(i) * Ecart \ 2 - 12, posMilieu + 45))
             Next
 
             'on efface la dernière frèche
