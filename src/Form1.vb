@@ -252,35 +252,8 @@ Public Class Form1
     End Sub
 
     Private Sub Supprimer_Click(sender As Object, e As EventArgs) Handles Supprimer.Click
-        If Index <> -1 Then
-            ListeValeursReelles.RemoveAt(Index - 1)
-            ListeValeursArrondies.RemoveAt(Index - 1)
-
-            ListViewValeurs.Clear()
-            ComboBox1.Items.Clear()
-            ListViewValeurs.Columns.Add("Valeur " & 0, 0, HorizontalAlignment.Center)
-            ListViewValeurs.Items.Add("")
-            ListViewValeurs.Width = 0
-
-            If ListeValeursArrondies.Count = 0 Then
-                Effacement()
-            Else
-                Dim i As Integer
-                For i = 0 To ListeValeursReelles.Count - 1
-                    ListViewValeurs.Columns.Add("Valeur " & (i + 1).ToString, 100, HorizontalAlignment.Center)
-                    ListViewValeurs.Items(0).SubItems.Add(ListeValeursReelles(i).ToString)
-                    ListViewValeurs.Width = ListViewValeurs.Width + 100
-                    ComboBox1.Items.Add((i + 1).ToString)
-                Next
-                TextBox1.Text = ListViewValeurs.Columns.Count
-
-                'appel procédure affichage dessin
-                AfficheDessin()
-            End If
-
-            ZoneSaisie.Text = String.Empty
-        End If
-        Index = -1
+        ' Supprimer deletes the picked span and rebuilds the table as Button1 does.
+        Button1_Click(sender, e)
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
